@@ -88,7 +88,6 @@ Friend Module Harness
         New_Data(config, sites)
         Dim my_Main As Form_Main = Global.My_Website_Monitor.My.MyProject.Forms.Form_Main
         my_Main.Show()
-        Messages.Clear()
         Return my_Main
     End Function
 

@@ -1,5 +1,6 @@
 ' Local peers that the tests start: python's http.server (a monitored site), python's smtpd
-' DebuggingServer (an SMTP server that prints what it gets) and tinyproxy (an HTTP proxy).
+' DebuggingServer (an SMTP server that prints what it gets), tinyproxy (an HTTP proxy) and the
+' stand-in of the maker's web service (stubs/WebService).
 Friend Class Peer
     Implements IDisposable
 
@@ -30,6 +31,11 @@ Friend Class Peer
         IO.File.WriteAllText(my_Conf, "Port " & my_Port & vbLf & "Listen 127.0.0.1" & vbLf & "Timeout 10" & vbLf & "Allow 127.0.0.1" & vbLf & "LogLevel Info" & vbLf &
                              If(upstream > 0, "Upstream http 127.0.0.1:" & upstream & vbLf, ""))
         Return New Peer("tinyproxy", "-d -c " & my_Conf, my_Port)
+    End Function
+
+    ' The web service publishing the release file.
+    Public Shared Function Service(ByVal release As String) As Peer
+        Return New Peer("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebService.exe") & """ """ & release & """ {0}")
     End Function
 
     Private Sub New(ByVal file As String, ByVal args As String, Optional ByVal port As Integer = 0)
