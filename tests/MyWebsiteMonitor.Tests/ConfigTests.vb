@@ -114,7 +114,7 @@ Public Class ConfigTests
 
                  Dim my_Config = Open_Config(my_Main)
                  Assert.Equal(Not my_Before, my_Config.CK_Autostart.Checked)
-                 GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(my_Config.CK_Autostart, New Object() {EventArgs.Empty})
+                 Raise(my_Config.CK_Autostart, "OnClick", EventArgs.Empty)
                  Assert.Equal(my_Before, my_Main.TSM_Autostart.Checked)
                  Assert.Equal(my_Before, my_Config.CK_Autostart.Checked)
                  Assert.Equal(my_Before, my_Registered() IsNot Nothing)

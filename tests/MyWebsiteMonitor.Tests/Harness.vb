@@ -106,9 +106,13 @@ Friend Module Harness
         For Each my_Item As ListViewItem In main.ListView_Monitor.Items
             my_Item.Selected = (my_Item.Index = row)
         Next
-        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-            .Invoke(main.ListView_Monitor, New Object() {New MouseEventArgs(MouseButtons.Right, 1, 10, 30, 0)})
+        Raise(main.ListView_Monitor, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 10, 30, 0))
         main.CMS_Sites.Close()
+    End Sub
+
+    ' Raises an event of a control or tray icon as the user's action does, through its On... method.
+    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {args})
     End Sub
 
     Public Function Open_Form(Of T As Form)() As T

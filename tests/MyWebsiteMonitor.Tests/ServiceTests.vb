@@ -137,7 +137,7 @@ Public Class ServiceTests
         Using my_Service As Peer = Peer.Service(my_Release)
             OnUI(Sub()
                      Dim my_Main = Start_Main(Service_Config(my_Service.Port))
-                     my_Main.PB_Donate.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(my_Main.PB_Donate, New Object() {EventArgs.Empty})
+                     Raise(my_Main.PB_Donate, "OnClick", EventArgs.Empty)
                      Dim my_Question As String = Nothing
                      Dim my_Timer As New Timer With {.Interval = 200}
                      AddHandler my_Timer.Tick, Sub()

@@ -134,8 +134,7 @@ Public Class SiteListTests
                  Assert.True(my_Main.Visible And GLB_FRM_Main_Visible)
                  my_Main.TSM_Minimize.PerformClick()
                  Assert.False(my_Main.Visible Or GLB_FRM_Main_Visible)
-                 GetType(NotifyIcon).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-                     .Invoke(my_Main.NotifyIcon_WM, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                 Raise(my_Main.NotifyIcon_WM, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                  Assert.True(my_Main.Visible And GLB_FRM_Main_Visible)
                  ' the close box only hides it
                  my_Main.Close()
