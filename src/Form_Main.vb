@@ -13,6 +13,8 @@ Public Class Form_Main
         If PRG_Exit Or e.CloseReason = CloseReason.WindowsShutDown Or e.CloseReason = CloseReason.TaskManagerClosing Then
             Update_VLOG(TextBox_VLOG, PRG_Title & " - application closed", True)
             Update_VLOG(TextBox_VLOG, "", True)
+            ' Under Mono a tray icon left to the finalizer fails once the display is gone, and the program does not end.
+            NotifyIcon_WM.Dispose()
         Else
             ' simulate minimize to systray instead of close when user click [X]
             Hide_Form(Me)
@@ -850,8 +852,25 @@ Public Class Form_Main
         End If
     End Sub
 
+    Private Sub NotifyIcon_WM_BalloonTipShown(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIcon_WM.BalloonTipShown
+        ' Under Mono the balloon is a window at the bottom right of the screen: there it lies over the
+        ' tray icon and takes its clicks while it stays (10 s at least), so it is lifted by its height.
+        For Each my_Form As Form In Application.OpenForms
+            If my_Form.GetType().DeclaringType Is GetType(NotifyIcon) Then my_Form.Top -= my_Form.Height
+        Next
+    End Sub
+
     Private Sub TSM_Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Update.Click
         WEB_CheckUpdate(False, NotifyIcon_WM)
+    End Sub
+
+    ''' <summary>
+    ''' Hidden to the tray (Hide_Form), the window is not shown until show_myForm. Mono shows a form
+    ''' again once its Load is over, even when Load hid it: then it is hidden at once.
+    ''' </summary>
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        MyBase.SetVisibleCore(value And GLB_FRM_Main_Visible)
+        If Visible And Not GLB_FRM_Main_Visible Then MyBase.SetVisibleCore(False)
     End Sub
 
     Private Sub Button_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_About.Click, TSM_About.Click

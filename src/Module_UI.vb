@@ -50,20 +50,13 @@ Public Module Module_UI
     End Sub
 
     ' Hide_Form
-    ' PURPOSE: hide the main window to the systray; it stays hidden when it is shown again while
-    '          loading, until show_myForm
+    ' PURPOSE: hide the main window to the systray; it stays hidden until show_myForm
+    '          (Form_Main.SetVisibleCore)
     ' IN: my_Form (FORM) the main window
     ' OUT: n/a
     Public Sub Hide_Form(ByVal my_Form As Form)
         GLB_FRM_Main_Visible = False
-        RemoveHandler my_Form.VisibleChanged, AddressOf Keep_Hidden
-        AddHandler my_Form.VisibleChanged, AddressOf Keep_Hidden
         my_Form.Hide()
-    End Sub
-
-    Private Sub Keep_Hidden(ByVal sender As Object, ByVal e As EventArgs)
-        Dim my_Form As Form = sender
-        If my_Form.Visible And Not GLB_FRM_Main_Visible Then my_Form.BeginInvoke(New MethodInvoker(AddressOf my_Form.Hide))
     End Sub
 
     ' show_myForm

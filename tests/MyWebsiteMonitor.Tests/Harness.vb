@@ -72,6 +72,7 @@ Friend Module Harness
         IO.File.WriteAllText(IO.Path.Combine(my_Data, "config.ini"), config & vbLf)
         If sites IsNot Nothing Then IO.File.WriteAllText(IO.Path.Combine(my_Data, "websitedata.ini"), sites)
         PRG_Exit = False
+        GLB_FRM_Main_Visible = True
         WM_Monitoring = False
         WM_Monitoring_reInit = False
         Messages.Clear()

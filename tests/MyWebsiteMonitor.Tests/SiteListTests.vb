@@ -34,11 +34,13 @@ Public Class SiteListTests
                  Global.My_Website_Monitor.My.MyProject.Forms.Form_Main = Nothing
                  New_Data(config:="")
                  Dim my_Hidden As Boolean = True
+                 Dim my_Icon_Gone As Boolean = False
                  Dim my_Timer As New Timer With {.Interval = 500}
                  AddHandler my_Timer.Tick, Sub()
                                                my_Timer.Stop()
                                                Dim my_Main = Global.My_Website_Monitor.My.MyProject.Forms.Form_Main
                                                my_Hidden = Not (GLB_FRM_Main_Visible Or my_Main.Visible) And my_Main.TSM_Minimize.Checked
+                                               AddHandler my_Main.NotifyIcon_WM.Disposed, Sub() my_Icon_Gone = True
                                                my_Main.TSM_Exit.PerformClick()
                                            End Sub
                  my_Timer.Start()
@@ -46,6 +48,8 @@ Public Class SiteListTests
                  Global.My_Website_Monitor.My.MyProject.Application.Run(New String() {"/start"})
                  Assert.True(my_Hidden)
                  Assert.True(PRG_Exit)
+                 ' the tray icon goes with the program, or Mono's finalizer keeps the process running
+                 Assert.True(my_Icon_Gone)
                  Assert.Contains("application closed", IO.File.ReadAllText(DAT_VLOG))
              End Sub)
     End Sub
@@ -136,9 +140,11 @@ Public Class SiteListTests
                  Assert.False(my_Main.Visible Or GLB_FRM_Main_Visible)
                  Raise(my_Main.NotifyIcon_WM, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                  Assert.True(my_Main.Visible And GLB_FRM_Main_Visible)
-                 ' the close box only hides it
+                 ' the close box only hides it; its balloon leaves the tray at the bottom of the screen free
                  my_Main.Close()
                  Assert.False(my_Main.IsDisposed Or my_Main.Visible)
+                 Dim my_Balloon As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.GetType().DeclaringType Is GetType(NotifyIcon))
+                 Assert.True(my_Balloon.Bottom <= Screen.PrimaryScreen.Bounds.Bottom - my_Balloon.Height)
              End Sub)
     End Sub
 
