@@ -17,7 +17,7 @@ Public Module Module_Config
     ' Config_Save
     ' PURPOSE: write a setting, or remove it
     ' IN: my_Key (STRING) setting name
-    '     my_Value (STRING) new value (one line)
+    '     my_Value (STRING) new value; a line break in it is kept as "<br>", so the value stays one line
     '     my_Unused (STRING) always "" in the callers
     '     my_Remove (BOOLEAN) True = remove the setting
     ' OUT: n/a
@@ -25,7 +25,7 @@ Public Module Module_Config
         Dim my_Lines As New List(Of String)
         If IO.File.Exists(DAT_Config) Then my_Lines.AddRange(IO.File.ReadAllLines(DAT_Config))
         my_Lines.RemoveAll(Function(my_Line) my_Line.StartsWith(my_Key & "=", StringComparison.Ordinal))
-        If Not my_Remove Then my_Lines.Add(my_Key & "=" & my_Value)
+        If Not my_Remove Then my_Lines.Add(my_Key & "=" & Text.RegularExpressions.Regex.Replace(my_Value, "\r\n?|\n", "<br>"))
         IO.File.WriteAllLines(DAT_Config, my_Lines)
     End Sub
 

@@ -16,15 +16,18 @@ Public Module Module_Web
 
     ' the proxy of WEB_CheckURL, Nothing = direct connection
     Private WEB_Proxy As Net.IWebProxy = Nothing
+    ' why the proxy given to WEB_InitProxy cannot be set up, "" = it is set up
+    Private WEB_Proxy_Error As String = ""
 
     ' WEB_CheckURL
     ' PURPOSE: verify that a site answers over HTTP (through the proxy when one is set)
     ' IN: my_URL (STRING) site URL
     '     my_Unused (OBJECT) always Nothing in the callers
     ' OUT: (STRING) "" when the site answers; else a code letter and the error:
-    '      "P" the proxy failed (WEB_Error_Proxy = True), "H" HTTP error, "N" no answer, "E" other error
+    '      "P" the proxy failed or cannot be set up (WEB_Error_Proxy = True), "H" HTTP error, "N" no answer, "E" other error
     Public Function WEB_CheckURL(ByVal my_URL As String, ByVal my_Unused As Object) As String
-        WEB_Error_Proxy = False
+        WEB_Error_Proxy = (WEB_Proxy_Error <> "")
+        If WEB_Error_Proxy Then Return "P" & WEB_Proxy_Error
         Try
             Dim my_Request As Net.HttpWebRequest = Net.WebRequest.Create(my_URL)
             my_Request.Proxy = WEB_Proxy
@@ -54,7 +57,7 @@ Public Module Module_Web
             If Config_Read("proxyPort", "") <> "" Then my_Address &= ":" & Config_Read("proxyPort", "")
             WEB_InitProxy(my_Address, my_Decrypt(Config_Read("proxyUser", ""), Nothing), my_Decrypt(Config_Read("proxyPassword", ""), Nothing))
         Else
-            WEB_Proxy = Nothing
+            WEB_InitProxy("", "", "")
         End If
     End Sub
 
@@ -62,14 +65,19 @@ Public Module Module_Web
     ' PURPOSE: set the proxy of WEB_CheckURL
     ' IN: my_Address (STRING) "host:port", "" = direct connection
     '     my_User, my_Password (STRING) credentials, "" = none
+    ' A proxy that cannot be set up is logged, and WEB_CheckURL then answers "P".
     Public Sub WEB_InitProxy(ByVal my_Address As String, ByVal my_User As String, ByVal my_Password As String)
-        If my_Address = "" Then
-            WEB_Proxy = Nothing
-            Exit Sub
-        End If
-        Dim my_Proxy As New Net.WebProxy(my_Address)
-        If my_User <> "" Then my_Proxy.Credentials = New Net.NetworkCredential(my_User, my_Password)
-        WEB_Proxy = my_Proxy
+        WEB_Proxy = Nothing
+        WEB_Proxy_Error = ""
+        If my_Address = "" Then Exit Sub
+        Try
+            Dim my_Proxy As New Net.WebProxy(my_Address)
+            If my_User <> "" Then my_Proxy.Credentials = New Net.NetworkCredential(my_User, my_Password)
+            WEB_Proxy = my_Proxy
+        Catch ex As Exception
+            WEB_Proxy_Error = ex.Message
+            Update_LOG("ERROR [WEB_InitProxy(" & my_Address & ")]: " & ex.Message, False, "", False)
+        End Try
     End Sub
 
     ' init_SMTP

@@ -50,6 +50,19 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
+    Public Sub A_line_typed_at_the_end_of_the_body_is_saved_on_its_line_and_read_back()
+        OnUI(Sub()
+                 Dim my_Main = Start_Main()
+                 Dim my_Config = Open_Config(my_Main)
+                 ' Enter in Mono's text box puts a bare LF
+                 my_Config.TB_Email_Body.Text &= vbLf & "Y"
+                 my_Config.Button_Save.PerformClick()
+                 Assert.EndsWith("%error%<br>Y", Config_Read("emailBody", ""))
+                 Assert.EndsWith("%error%" & vbCrLf & "Y", Open_Config(my_Main).TB_Email_Body.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Test_email_is_sent_from_the_fields_on_screen_or_says_why_not()
         Using my_Smtp As Peer = Peer.Smtp()
             OnUI(Sub()
@@ -95,6 +108,23 @@ Public Class ConfigTests
                      my_Config.Close()
                  End Sub)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_proxy_that_is_no_address_fails_as_a_proxy_and_the_checks_go_on()
+        OnUI(Sub()
+                 Dim my_Main = Start_Main(sites:=Site_Line("Local", "http://127.0.0.1:1/"))
+                 Dim my_Config = Open_Config(my_Main)
+                 my_Config.CK_Proxy.Checked = True
+                 my_Config.TB_Proxy_Port.Text = "8250"
+                 my_Config.Button_Verify_Proxy.PerformClick()
+                 my_Config.Button_Save.PerformClick()
+                 my_Main.TSM_Check_All.PerformClick()
+                 Assert.Equal({"Proxy test failed!", "Proxy error"}, Messages.ToArray())
+                 Assert.Equal("PROXY ERROR", my_Main.ListView_Monitor.Items(0).SubItems(2).Text)
+                 Assert.True(my_Main.Timer_CHECK.Enabled)
+                 Assert.Contains("ERROR [WEB_InitProxy(:8250)]", IO.File.ReadAllText(DAT_Path & "error.log"))
+             End Sub)
     End Sub
 
     <Fact>
