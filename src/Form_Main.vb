@@ -865,12 +865,32 @@ Public Class Form_Main
     End Sub
 
     ''' <summary>
-    ''' Hidden to the tray (Hide_Form), the window is not shown until show_myForm. Mono shows a form
-    ''' again once its Load is over, even when Load hid it: then it is hidden at once.
+    ''' Hidden to the tray (Hide_Form), the window is not shown until show_myForm. Shown, the site
+    ''' list is laid out again: Mono stacks its header over its rows only while it is visible.
     ''' </summary>
     Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
         MyBase.SetVisibleCore(value And GLB_FRM_Main_Visible)
-        If Visible And Not GLB_FRM_Main_Visible Then MyBase.SetVisibleCore(False)
+        If Visible Then ListView_Monitor.BeginUpdate() : ListView_Monitor.EndUpdate()
+    End Sub
+
+    ''' <summary>
+    ''' The window is created unmapped: Load, not the creation, decides whether it is shown.
+    ''' </summary>
+    Protected Overrides ReadOnly Property CreateParams() As CreateParams
+        Get
+            Dim my_Params As CreateParams = MyBase.CreateParams
+            If Not IsHandleCreated Then my_Params.Style = my_Params.Style And Not &H10000000 ' WS_VISIBLE
+            Return my_Params
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Mono runs Load here, then marks the form visible again before it maps the window: a window
+    ''' that Load hid to the tray is marked hidden again first, so it is never mapped.
+    ''' </summary>
+    Protected Overrides Sub OnCreateControl()
+        MyBase.OnCreateControl()
+        If Not GLB_FRM_Main_Visible Then MyBase.SetVisibleCore(False)
     End Sub
 
     Private Sub Button_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_About.Click, TSM_About.Click

@@ -116,6 +116,56 @@ Friend Module Harness
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {args})
     End Sub
 
+    ' Our own connection to the X server, to see there what Mono does with the windows.
+    Private Declare Function XOpenDisplay Lib "libX11" (ByVal name As IntPtr) As IntPtr
+    Private Declare Function XDefaultRootWindow Lib "libX11" (ByVal display As IntPtr) As IntPtr
+    Private Declare Function XSelectInput Lib "libX11" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal mask As IntPtr) As Integer
+    Private Declare Function XSync Lib "libX11" (ByVal display As IntPtr, ByVal discard As Boolean) As Integer
+    Private Declare Function XPending Lib "libX11" (ByVal display As IntPtr) As Integer
+    Private Declare Function XNextEvent Lib "libX11" (ByVal display As IntPtr, ByVal xevent As IntPtr) As Integer
+    Private Declare Function XQueryTree Lib "libX11" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef children As IntPtr, ByRef count As Integer) As Integer
+    Private ReadOnly X_Display As IntPtr = XOpenDisplay(IntPtr.Zero)
+
+    ' The X windows inside a window, from the bottom of the stack to its top; Mono's frame of a control
+    ' is the parent of its Handle.
+    Private Function X_Children(ByVal window As IntPtr, Optional ByRef parent As IntPtr = Nothing) As List(Of IntPtr)
+        Dim my_Root, my_Children As IntPtr, my_Count As Integer
+        XQueryTree(X_Display, window, my_Root, parent, my_Children, my_Count)
+        Return Enumerable.Range(0, my_Count).Select(Function(i) Runtime.InteropServices.Marshal.ReadIntPtr(my_Children, i * IntPtr.Size)).ToList()
+    End Function
+
+    ' From now on the X server tells us of every top-level window that it maps.
+    Public Sub Watch_Maps()
+        XSelectInput(X_Display, XDefaultRootWindow(X_Display), New IntPtr(&H80000)) ' SubstructureNotifyMask
+        XSync(X_Display, False)
+    End Sub
+
+    ' True when the X server mapped the form's frame since Watch_Maps (a MapNotify event for it).
+    Public Function Was_Mapped(ByVal form As Form) As Boolean
+        Dim my_Frame As IntPtr
+        X_Children(form.Handle, my_Frame)
+        XSync(X_Display, False)
+        Dim my_Event As IntPtr = Runtime.InteropServices.Marshal.AllocHGlobal(192), my_Mapped As Boolean = False
+        Do While XPending(X_Display) > 0
+            XNextEvent(X_Display, my_Event)
+            ' type 19 = MapNotify; its mapped window follows serial, send_event, display and event
+            If Runtime.InteropServices.Marshal.ReadInt32(my_Event) = 19 AndAlso Runtime.InteropServices.Marshal.ReadIntPtr(my_Event, 5 * IntPtr.Size) = my_Frame Then my_Mapped = True
+        Loop
+        Runtime.InteropServices.Marshal.FreeHGlobal(my_Event)
+        Return my_Mapped
+    End Function
+
+    ' True when Mono's header row of the list is stacked above its rows (which cover the whole list).
+    Public Function Header_On_Top(ByVal list As ListView) As Boolean
+        Dim my_Frame = Function(name As String)
+                           Dim my_Parent As IntPtr
+                           X_Children(CType(list.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(list), Control).Handle, my_Parent)
+                           Return my_Parent
+                       End Function
+        Dim my_Stack As List(Of IntPtr) = X_Children(list.Handle)
+        Return my_Stack.IndexOf(my_Frame("header_control")) > my_Stack.IndexOf(my_Frame("item_control"))
+    End Function
+
     Public Function Open_Form(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
     End Function

@@ -34,12 +34,18 @@ Public Class SiteListTests
                  Global.My_Website_Monitor.My.MyProject.Forms.Form_Main = Nothing
                  New_Data(config:="")
                  Dim my_Hidden As Boolean = True
+                 Dim my_Header_On_Top As Boolean = False
                  Dim my_Icon_Gone As Boolean = False
+                 Watch_Maps()
                  Dim my_Timer As New Timer With {.Interval = 500}
                  AddHandler my_Timer.Tick, Sub()
                                                my_Timer.Stop()
                                                Dim my_Main = Global.My_Website_Monitor.My.MyProject.Forms.Form_Main
-                                               my_Hidden = Not (GLB_FRM_Main_Visible Or my_Main.Visible) And my_Main.TSM_Minimize.Checked
+                                               my_Hidden = Not (GLB_FRM_Main_Visible Or my_Main.Visible Or Was_Mapped(my_Main)) And my_Main.TSM_Minimize.Checked
+                                               ' a tray click shows it with the list's header row over its rows
+                                               Raise(my_Main.NotifyIcon_WM, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                                               Pump(200)
+                                               my_Header_On_Top = Header_On_Top(my_Main.ListView_Monitor)
                                                AddHandler my_Main.NotifyIcon_WM.Disposed, Sub() my_Icon_Gone = True
                                                my_Main.TSM_Exit.PerformClick()
                                            End Sub
@@ -47,6 +53,7 @@ Public Class SiteListTests
                  ' the program's own start: My.Application creates Form_Main and runs until it closes
                  Global.My_Website_Monitor.My.MyProject.Application.Run(New String() {"/start"})
                  Assert.True(my_Hidden)
+                 Assert.True(my_Header_On_Top)
                  Assert.True(PRG_Exit)
                  ' the tray icon goes with the program, or Mono's finalizer keeps the process running
                  Assert.True(my_Icon_Gone)
