@@ -339,14 +339,21 @@ Public Class Form_Config
         If TB_SMTP_URL.Text = "" Or TB_SMTP_Port.Text = "" Or TB_Email_FROM.Text = "" Or TB_Email_TO.Text = "" Then
             my_MsgBox("Cannot send a test email: insert all the information in the SMTP config!", MessageBoxIcon.Exclamation, False)
         Else
-            'set the BCC if exists
-            If TB_Email_BCC.Text <> "" Then email_bcc = New MailAddress(TB_Email_BCC.Text)
+            ' A malformed address is reported like a failed send.
+            Dim email_sent As Boolean = False
+            Try
+                'set the BCC if exists
+                If TB_Email_BCC.Text <> "" Then email_bcc = New MailAddress(TB_Email_BCC.Text)
 
-            'send email
-            If NET_Send_Email(New MailAddress(TB_Email_FROM.Text), New MailAddress(TB_Email_TO.Text), email_bcc, _
-                              "[My Website Monitor] test email", _
-                              "Test email sent using My Website Monitor.", _
-                              MailPriority.High) = True Then
+                'send email
+                email_sent = NET_Send_Email(New MailAddress(TB_Email_FROM.Text), New MailAddress(TB_Email_TO.Text), email_bcc, _
+                                            "[My Website Monitor] test email", _
+                                            "Test email sent using My Website Monitor.", _
+                                            MailPriority.High)
+            Catch ex As Exception
+                NET_Error_Send_EMail = ex.Message
+            End Try
+            If email_sent Then
                 Me.Button_Test_Email.Text = "Email sent"
             Else
                 my_MsgBox("Cannot send email, error:" & vbCrLf & vbCrLf & NET_Error_Send_EMail, _

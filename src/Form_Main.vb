@@ -364,6 +364,8 @@ Public Class Form_Main
         Dim my_dir_EMAIL_FROM As String = ""
         Dim my_dir_EMAIL_TO As String = ""
         Dim my_dir_EMAIL_BCC As String = ""
+        Dim my_smtp_FROM As Net.Mail.MailAddress = Nothing
+        Dim my_smtp_TO As Net.Mail.MailAddress = Nothing
         Dim my_smtp_BCC As Net.Mail.MailAddress = Nothing
         Dim my_init_EMAIL As Boolean = False
         Dim my_Retry As Integer = 0
@@ -412,14 +414,15 @@ Public Class Form_Main
 
                 ' check ping
                 Dim my_Ping As New Net.NetworkInformation.Ping
-                ' Only the scheme is removed. Any port or path stays in the ping target, and
-                ' errors from Send are stored as the ping status.
+                ' The scheme, and any port or path, are removed to leave the host. Errors from
+                ' Send are stored as the ping status.
                 Dim my_Ping_to_Check As String = WM_SiteData(my_FOR_List).s_SiteURL
                 If my_Ping_to_Check.ToUpper.StartsWith("HTTP://") Then
                     my_Ping_to_Check = Mid(my_Ping_to_Check, 8) ' remove http://
                 ElseIf my_Ping_to_Check.ToUpper.StartsWith("HTTPS://") Then
                     my_Ping_to_Check = Mid(my_Ping_to_Check, 9) ' remove https://
                 End If
+                my_Ping_to_Check = my_Ping_to_Check.Split("/"c, ":"c)(0)
                 Try
                     Dim my_PingResult As Net.NetworkInformation.PingReply = my_Ping.Send(my_Ping_to_Check, 5000)
                     If my_PingResult.Status = Net.NetworkInformation.IPStatus.Success Then
@@ -441,6 +444,7 @@ Public Class Form_Main
                     WM_SiteData(my_FOR_List).s_PingStatus = my_error
                     WM_SiteData(my_FOR_List).s_PingTime = ""
                 End Try
+                my_Ping.Dispose()
 
                 ' view result
                 If my_WebSite_ERROR = "" Then
@@ -500,9 +504,17 @@ Public Class Form_Main
                         my_dir_EMAIL_FROM = Config_Read("emailFROM", "")
                         my_dir_EMAIL_TO = Config_Read("emailTO", "")
                         my_dir_EMAIL_BCC = Config_Read("emailBCC", "")
-                        If my_dir_EMAIL_BCC <> "" Then
-                            my_smtp_BCC = New Net.Mail.MailAddress(my_dir_EMAIL_BCC)
-                        End If
+                        ' A malformed address leaves no sender, so each send below fails and is logged.
+                        Try
+                            my_smtp_FROM = New Net.Mail.MailAddress(my_dir_EMAIL_FROM)
+                            my_smtp_TO = New Net.Mail.MailAddress(my_dir_EMAIL_TO)
+                            If my_dir_EMAIL_BCC <> "" Then
+                                my_smtp_BCC = New Net.Mail.MailAddress(my_dir_EMAIL_BCC)
+                            End If
+                        Catch ex As Exception
+                            my_smtp_FROM = Nothing
+                            Update_LOG("ERROR [email address]: " & ex.Message, False, "", False)
+                        End Try
                     End If
 
                     ' verify if the email alert must be sent
@@ -525,19 +537,22 @@ Public Class Form_Main
                         my_Email_Body = my_Email_Body.Replace("%lastcheck%", Convert_Date_to_String(WM_SiteData(my_FOR_List).s_LastCheck, True))
                         my_Email_Body = my_Email_Body.Replace("%error%", WM_SiteData(my_FOR_List).s_ErrorDetails)
 
-                        If NET_Send_Email(New Net.Mail.MailAddress(my_dir_EMAIL_FROM), New Net.Mail.MailAddress(my_dir_EMAIL_TO), my_smtp_BCC, my_Email_Subject, my_Email_Body, Net.Mail.MailPriority.High) Then
+                        If NET_Send_Email(my_smtp_FROM, my_smtp_TO, my_smtp_BCC, my_Email_Subject, my_Email_Body, Net.Mail.MailPriority.High) Then
                             my_Status &= " (email sent)"
                             Update_VLOG(TextBox_VLOG, "Alert email sent: " & WM_SiteData(my_FOR_List).s_SiteName & " - " & WM_SiteData(my_FOR_List).s_SiteURL & " [to: " & my_dir_EMAIL_TO & "]", True)
                         Else
                             my_Status &= " (email NOT sent - error)"
                             Update_VLOG(TextBox_VLOG, "ERROR cannot send alert email to " & my_dir_EMAIL_TO & " - verify the log", True)
+                            ' not sent: the next check of the down site tries again
+                            WM_SiteData(my_FOR_List).s_EmailKOSent = False
                         End If
                     End If
 
                     ' verify if is necessary to send email because the site is now online (ok) (emailKOsent must be true)
-                    If WM_SiteData(my_FOR_List).s_Retry = 0 And WM_SiteData(my_FOR_List).s_EmailKOSent And Not WM_SiteData(my_FOR_List).s_EmailOKSent Then
+                    ' A proxy error also resets the retries, but the site was not reached.
+                    If my_WebSite_ERROR = "" And WM_SiteData(my_FOR_List).s_EmailKOSent And Not WM_SiteData(my_FOR_List).s_EmailOKSent Then
                         my_Status = "OK"
-                        If NET_Send_Email(New Net.Mail.MailAddress(my_dir_EMAIL_FROM), New Net.Mail.MailAddress(my_dir_EMAIL_TO), my_smtp_BCC, "[My Website Monitor] Site back online: " & WM_SiteData(my_FOR_List).s_SiteURL, "Site back online: " & WM_SiteData(my_FOR_List).s_SiteName & " - " & WM_SiteData(my_FOR_List).s_SiteURL, Net.Mail.MailPriority.High) Then
+                        If NET_Send_Email(my_smtp_FROM, my_smtp_TO, my_smtp_BCC, "[My Website Monitor] Site back online: " & WM_SiteData(my_FOR_List).s_SiteURL, "Site back online: " & WM_SiteData(my_FOR_List).s_SiteName & " - " & WM_SiteData(my_FOR_List).s_SiteURL, Net.Mail.MailPriority.High) Then
                             Update_VLOG(TextBox_VLOG, "Email 'site back online' sent: " & WM_SiteData(my_FOR_List).s_SiteName & " - " & WM_SiteData(my_FOR_List).s_SiteURL & " [to: " & my_dir_EMAIL_TO & "]", True)
                         Else
                             Update_VLOG(TextBox_VLOG, "ERROR cannot send email 'site back online' to " & my_dir_EMAIL_TO & " - verify the log", True)

@@ -78,11 +78,17 @@ Public Class ConfigTests
                      my_Config.Button_Test_Email.PerformClick()
                      Assert.Equal("Email sent", my_Config.Button_Test_Email.Text)
 
+                     my_Config.TB_Email_TO.Text = "admin example.org"
+                     my_Config.Button_Test_Email.PerformClick()
+                     Assert.StartsWith("Cannot send email, error:", Messages.Last())
+                     Assert.True(my_Config.Button_Test_Email.Enabled)
+                     my_Config.TB_Email_TO.Text = "admin@example.org"
+
                      my_Config.TB_SMTP_Port.Text = Peer.Free_Port().ToString()
                      my_Config.Button_Test_Email.PerformClick()
                      Assert.StartsWith("Cannot send email, error:" & vbCrLf & vbCrLf, Messages.Last())
                      Assert.NotEqual("Cannot send email, error:" & vbCrLf & vbCrLf, Messages.Last())
-                     Assert.Equal(2, Messages.Count)
+                     Assert.Equal(3, Messages.Count)
                      my_Config.Close()
                  End Sub)
             Assert.Contains("Subject: [My Website Monitor] test email", my_Smtp.Output)

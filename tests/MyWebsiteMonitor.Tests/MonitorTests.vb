@@ -101,13 +101,30 @@ Public Class MonitorTests
                      Next
                      Assert.Equal("DOWN (3) (email sent)", my_Main.ListView_Monitor.Items(0).SubItems(2).Text)
                      Assert.Equal(1, System.Text.RegularExpressions.Regex.Matches(my_Main.TextBox_VLOG.Text, "Alert email sent: Local").Count)
+                     ' a proxy failure is no sign that the site is back
+                     Config_Save("proxy", "Y", "", False)
+                     Config_Save("proxyAddress", "127.0.0.1", "", False)
+                     Config_Save("proxyPort", Peer.Free_Port().ToString(), "", False)
+                     my_Main.TSM_Check_All.PerformClick()
+                     Assert.Equal("PROXY ERROR", my_Main.ListView_Monitor.Items(0).SubItems(2).Text)
+                     Assert.DoesNotContain("Email 'site back online' sent", my_Main.TextBox_VLOG.Text)
+                     Config_Save("proxy", "N", "", False)
                      my_Site = Peer.Site(my_Folder, my_Port)
                      my_Main.TSM_Check_All.PerformClick()
                      my_Main.TSM_Check_All.PerformClick()
                      Assert.Equal("OK", my_Main.ListView_Monitor.Items(0).SubItems(2).Text)
                      Assert.Equal(1, System.Text.RegularExpressions.Regex.Matches(my_Main.TextBox_VLOG.Text, "Email 'site back online' sent").Count)
+
+                     ' a malformed address: the alert fails and the checks go on
+                     Config_Save("emailTO", "admin example.org", "", False)
+                     my_Site.Dispose()
+                     my_Main.TSM_Check_All.PerformClick()
+                     my_Main.TSM_Check_All.PerformClick()
+                     Assert.Equal("DOWN (2) (email NOT sent - error)", my_Main.ListView_Monitor.Items(0).SubItems(2).Text)
+                     my_Main.TSM_Check_All.PerformClick()
+                     Assert.Equal("DOWN (3) (email NOT sent - error)", my_Main.ListView_Monitor.Items(0).SubItems(2).Text)
+                     Assert.True(my_Main.Timer_CHECK.Enabled)
                  End Sub)
-            my_Site.Dispose()
             Dim my_Mails As String = my_Smtp.Output
             Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(my_Mails, "MESSAGE FOLLOWS").Count)
             Assert.Contains("Subject: Local is down", my_Mails)
