@@ -18,7 +18,7 @@ Public Class Form_Bundle_Q
         Me.TopMost = False
     End Sub
 
-    Private Sub Button_Donate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Response_Y.Click
+    Private Sub Button_Response_Y_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Response_Y.Click
         Me.Close()
     End Sub
 End Class

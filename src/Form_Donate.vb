@@ -14,7 +14,7 @@ Public Class Form_Donate
         End If
     End Sub
 
-    Private Sub Form_Help_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Donate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim BI_License_Readed As String
 

@@ -763,7 +763,7 @@ Public Class Form_Main
     ''' The order matters. Marking the row first stops a running check from saving the record back;
     ''' then the record is removed from the file, then the data is reloaded.
     ''' </summary>
-    Private Sub Button_Delete_Site_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Delete_Site.Click
+    Private Sub TSM_Delete_Site_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Delete_Site.Click
         If check_SiteIsSelected() Then
             If my_MsgBox("Delete site [" & ListView_Monitor.SelectedItems(0).Text & "]?", MessageBoxIcon.Question, True) = Windows.Forms.DialogResult.Yes Then
                 ' deleting
