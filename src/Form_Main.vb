@@ -194,7 +194,7 @@ Public Class Form_Main
         ' read website file
         Try
             ' load file
-            Dim my_WebsiteFile() As String = Config_MPS_Read("").Split(Chr(10))
+            Dim my_WebsiteFile() As String = Config_MPS_Read("").Split(vbLf)
             Dim my_Line As String = ""
             Dim my_Site_SECT As Integer = -1
             Dim my_SiteSaved As Boolean = False
@@ -368,10 +368,8 @@ Public Class Form_Main
         Dim my_smtp_TO As Net.Mail.MailAddress = Nothing
         Dim my_smtp_BCC As Net.Mail.MailAddress = Nothing
         Dim my_init_EMAIL As Boolean = False
-        Dim my_Retry As Integer = 0
         Dim my_Site_Down As Boolean = False
-        Dim my_FOR_begin As Integer = 0
-        For my_FOR_List As Integer = my_FOR_begin To WM_SiteData.Length - 1
+        For my_FOR_List As Integer = 0 To WM_SiteData.Length - 1
 
             ' do the quit if asked
             If PRG_Exit Then

@@ -49,12 +49,12 @@ Public Module Module_Config
         Try
             Dim my_Lines As New List(Of String)
             Dim my_Found As Boolean = False
-            For Each my_Line As String In Config_MPS_Read("").Split(Chr(10))
+            For Each my_Line As String In Config_MPS_Read("").Split(vbLf)
                 If my_Line.Contains(my_Key) Then
                     my_Found = True
                     If my_Data <> "" Then my_Lines.Add(my_Data)
                 ElseIf Trim(my_Line) <> "" Then
-                    my_Lines.Add(my_Line.TrimEnd(Chr(13)))
+                    my_Lines.Add(my_Line.TrimEnd(vbCr))
                 End If
             Next
             If Not my_Found And Not my_OnlyIfFound And my_Data <> "" Then my_Lines.Add(my_Data)

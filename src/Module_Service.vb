@@ -42,7 +42,7 @@ Public Module Module_Service
     Private Function WEB_Read_Release() As String()
         Dim my_Answer As String = WEB_Service_Get("version")
         If my_Answer Is Nothing Then Return Nothing
-        Return my_Answer.Split(Chr(10))
+        Return my_Answer.Split(vbLf)
     End Function
 
     ' WEB_CheckUpdate
